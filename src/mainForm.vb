@@ -69,6 +69,11 @@ Public Class mainForm
         Keys(e.KeyValue) = False
     End Sub
 
+    ' A key or mouse button released in another window sends no KeyUp or MouseUp here, so losing the focus ends every hold.
+    Private Sub mainForm_Deactivate() Handles MyBase.Deactivate
+        Array.Clear(Keys, 0, Keys.Length)
+    End Sub
+
     Private Sub begin_jog_Click() Handles begin_jog.Click
         g.command("SH XY")
         g.command("BG XY")

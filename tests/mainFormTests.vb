@@ -85,6 +85,10 @@ Public Class mainFormTests
         Tick()
         Assert.Equal("400,-400", Speeds())
         Assert.Equal({"JG 400,-400"}, Sent())
+        ' Keys released in another window send no key-up: losing the focus ends the hold.
+        Raise(form, "OnDeactivate", EventArgs.Empty)
+        Tick()
+        Assert.Equal("0,0", Speeds())
     End Sub
 
     <Fact>
