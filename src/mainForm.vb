@@ -49,7 +49,6 @@ Public Class mainForm
         Select Case e.KeyCode
             Case KeyCodes.down, KeyCodes.up, KeyCodes.left, KeyCodes.right
                 e.IsInputKey = True
-                Exit Select
         End Select
     End Sub
 
@@ -57,7 +56,6 @@ Public Class mainForm
         Select Case e.KeyCode
             Case KeyCodes.down, KeyCodes.up, KeyCodes.left, KeyCodes.right
                 e.IsInputKey = True
-                Exit Select
         End Select
     End Sub
 
